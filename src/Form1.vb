@@ -332,7 +332,7 @@ Public Class Form1
             _Char = False
             If _FldType = "text" Then
                 _Char = True
-                _TgtFld = CStr(_DGV_Fld.Rows(e.RowIndex).Cells(0).Value)
+                _TgtFld = CStr(_DGV_Fld.Rows(e.RowIndex).Cells(1).Value)
                 ' Execute is enabled only once a table's data is shown, so the converters stay off
                 ' until then.
                 If _B_Execute.Enabled = True Then
@@ -557,7 +557,7 @@ Public Class Form1
         Try
             If _DGV_Fld.SelectedRows.Count = 1 Then
                 ' The stored name is inserted later by _MI_Pst and _MI_Pst2.
-                _SelFld = _DGV_Fld.SelectedRows(0).Cells(0).Value.ToString
+                _SelFld = _DGV_Fld.SelectedRows(0).Cells(1).Value.ToString
             End If
         Catch ex As Exception
         End Try
