@@ -1,9 +1,5 @@
 ' Jobs 8, 9 and 14: the field list's chosen text column, its converters and the query helpers.
 Public Class FieldTests
-    Private Shared Function Names(ByVal grid As DataGridView) As String
-        Return String.Join(",", From r As DataGridViewRow In grid.Rows Where Not r.IsNewRow Select CStr(r.Cells("name").Value))
-    End Function
-
     Private Shared Function ChooseField(ByVal form As Form1, ByVal index As Integer) As Form1
         form._DGV_Fld.CurrentCell = form._DGV_Fld.Rows(index).Cells(0)
         Return form

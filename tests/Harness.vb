@@ -53,6 +53,11 @@ Public Module Harness
         Return CType(form._TC.SelectedTab.Controls(0), DataGridView)
     End Function
 
+    ' The name column of the grid's rows, without the new-row placeholder.
+    Public Function Names(ByVal grid As DataGridView) As String
+        Return String.Join(",", From r As DataGridViewRow In grid.Rows Where Not r.IsNewRow Select CStr(r.Cells("name").Value))
+    End Function
+
     ' Moves the focus into box and out of it again.
     Public Sub Leave(ByVal form As Form1, ByVal box As Control)
         form.ActiveControl = box

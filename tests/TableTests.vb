@@ -1,10 +1,6 @@
 ' Jobs 4, 5, 6, 7, 10, 11, 12, 16 and 17: tabs, reading, executing, committing and the buttons
 ' around the grid.
 Public Class TableTests
-    Private Shared Function Names(ByVal grid As DataGridView, ByVal column As String) As String()
-        Return (From r As DataGridViewRow In grid.Rows Where Not r.IsNewRow Select CStr(r.Cells(column).Value)).ToArray()
-    End Function
-
     <Fact>
     Public Sub OpeningTableGivesItsOwnTab()
         Dim db As String = MakeDb("tabs")
@@ -15,7 +11,7 @@ Public Class TableTests
             Assert.Equal({"items"}, From t As TabPage In form._TC.TabPages Select t.Text)
             Assert.Equal({"id", "name", "qty"}, From r As DataGridViewRow In form._DGV_Fld.Rows Select CStr(r.Cells("name").Value))
             Assert.Equal("Select * From items", form._CbBx_Read.Text)
-            Assert.Equal({"abc", "ＡＢＣ", "ｶﾀｶﾅ"}, Names(items, "name"))
+            Assert.Equal("abc,ＡＢＣ,ｶﾀｶﾅ", Names(items))
             Dim other As DataGridView = Open(form, "other")
             Assert.Equal(2, form._TC.TabCount)
             Assert.Equal({"Select v From other", "Select * From other"}, form._CbBx_Read.Items.Cast(Of String)())
@@ -23,7 +19,7 @@ Public Class TableTests
             Assert.Equal(1, other.ColumnCount)
             Exec(db, "Delete From items")
             Assert.Same(items, Open(form, "items"))
-            Assert.Equal(3, Names(items, "name").Length)
+            Assert.Equal("abc,ＡＢＣ,ｶﾀｶﾅ", Names(items))
         End Using
     End Sub
 
