@@ -114,8 +114,7 @@ Public Class Form1
                 _CB1.GetUpdateCommand()
             Catch ex As Exception
                 _B_Update.Enabled = False
-                ' This is the same name as _SelTbl, which was taken from this selection.
-                _Tbls(CStr(_LB_Tbl.SelectedItems(0))) = False
+                _Tbls(_SelTbl) = False
             End Try
             Dim _Cnt As Integer = _DS1.Tables("Tbl1").Rows.Count
             _StsMsg.Text = _Cnt.ToString & "行読込みました"
@@ -146,14 +145,14 @@ Public Class Form1
     Private Sub _B_Update_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _B_Update.Click
         Try
             Dim TrSQL As SQLiteTransaction
-            ' The transaction runs on the connection opened by Read.
-            TrSQL = _Cn1.BeginTransaction
             ' The builder is rebuilt on the current adapter, because Execute or an earlier Update
             ' may have replaced _DA1.
             _CB1 = New SQLiteCommandBuilder(_DA1)
             _DA1.InsertCommand = _CB1.GetInsertCommand
             _DA1.UpdateCommand = _CB1.GetUpdateCommand
             _DA1.DeleteCommand = _CB1.GetDeleteCommand
+            ' The transaction runs on the connection opened by Read.
+            TrSQL = _Cn1.BeginTransaction
             _DA1.UpdateCommand.Transaction = TrSQL
             Dim iUpdTot As Integer
             Try

@@ -59,6 +59,32 @@ Public Class TableTests
             form._B_Update.PerformClick()
             Assert.Equal("0行処理し3行読込みました", form._StsMsg.Text)
             Assert.Equal("abc", Exec(db, "Select name From items Where id = 1"))
+            ' A commit that fails on a bad select (left by a failed 実行) holds no lock.
+            form._CbBx_Execute.Text = "Updat items"
+            form._B_Execute.PerformClick()
+            form._B_Update.PerformClick()
+            Assert.Contains("syntax error", form._StsMsg.Text)
+            Exec(db, "Update items Set qty = qty")
+            form._B_Read.PerformClick()
+            grid.Rows(0).Cells("name").Value = "changed"
+            form._B_Update.PerformClick()
+            Assert.Equal("1行処理し3行読込みました", form._StsMsg.Text)
+            Assert.Equal("changed", Exec(db, "Select name From items Where id = 1"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ReadWithoutKeyAfterConnectKeepsCommitOff()
+        Using form As Form1 = Start(MakeDb("nokey"))
+            Open(form, "items")
+            form._B_Connect.PerformClick()
+            form._CbBx_Read.Text = "Select name From items Where qty > 1"
+            form._B_Read.PerformClick()
+            Assert.Equal("2行読込みました", form._StsMsg.Text)
+            Assert.False(form._B_Update.Enabled)
+            Open(form, "other")
+            form._TC.SelectedIndex = 0
+            Assert.False(form._B_Update.Enabled)
         End Using
     End Sub
 
