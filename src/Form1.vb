@@ -83,7 +83,8 @@ Public Class Form1
             _StsMsg.Text = "読込開始します"
             _Sts.Refresh()
             ' Read creates the connection kept in _Cn1 and bound to _Cmd1. Execute and Update
-            ' reuse it, and their buttons are enabled only after a read.
+            ' reuse it, and their buttons are enabled only after a read. The previous one is closed.
+            If Not _Cn1 Is Nothing Then _Cn1.Close()
             _Cn1 = New SQLiteConnection(_ConStr)
             _Cn1.Open()
             _Cmd1.Connection = _Cn1
@@ -154,12 +155,16 @@ Public Class Form1
             ' The transaction runs on the connection opened by Read.
             TrSQL = _Cn1.BeginTransaction
             _DA1.UpdateCommand.Transaction = TrSQL
+            ' Rows keep their changes until the reload, so a failed update rolls back, shows its
+            ' error and leaves every edit in the grid to be committed again.
+            _DA1.AcceptChangesDuringUpdate = False
             Dim iUpdTot As Integer
             Try
                 iUpdTot = _DA1.Update(_DS1, "Tbl1")
                 TrSQL.Commit()
             Catch ex As Exception
                 TrSQL.Rollback()
+                Throw
             End Try
             ' Reloads from the database so the grid reflects what was actually stored.
             _Cmd1.CommandText = _CbBx_Read.Text
@@ -190,10 +195,9 @@ Public Class Form1
         Try
             _StsMsg.Text = "半角変換を開始します"
             _Sts.Refresh()
-            ' StrConv with locale 0 uses the current locale. A DBNull cell makes CStr throw, and
-            ' the empty Catch then ends the loop at that row, leaving the status text and progress
-            ' as they are.
+            ' StrConv with locale 0 uses the current locale. A DBNull cell stays as it is.
             For i As Integer = 0 To _SelDGV.Rows.Count - 1
+                If IsDBNull(_SelDGV.Rows(i).Cells(_TgtFld).Value) Then Continue For
                 _SelDGV.Rows(i).Cells(_TgtFld).Value = StrConv(CStr(_SelDGV.Rows(i).Cells(_TgtFld).Value), VbStrConv.Narrow, 0)
                 ' Percent of rows done. For example, with 11 rows and i = 3, the value is 3 / 10 *
                 ' 100 = 30.
@@ -209,6 +213,7 @@ Public Class Form1
             _StsMsg.Text = "全角変換を開始します"
             _Sts.Refresh()
             For i As Integer = 0 To _SelDGV.Rows.Count - 1
+                If IsDBNull(_SelDGV.Rows(i).Cells(_TgtFld).Value) Then Continue For
                 _SelDGV.Rows(i).Cells(_TgtFld).Value = StrConv(CStr(_SelDGV.Rows(i).Cells(_TgtFld).Value), VbStrConv.Wide, 0)
                 _Prg.Value = CInt(i / (_SelDGV.Rows.Count - 1) * 100)
             Next
@@ -230,6 +235,7 @@ Public Class Form1
             Dim _Upd2 As String = ""
             ' Stops at Count - 2 to leave out the grid's trailing new-row placeholder.
             For i As Integer = 0 To _SelDGV.Rows.Count - 2
+                If IsDBNull(_SelDGV.Rows(i).Cells(_TgtFld).Value) Then Continue For
                 ' When the search box is empty and the replacement contains %value% in any case,
                 ' each cell is wrapped instead of searched. For example, "[%VALUE%]" applied to
                 ' "abc" gives "[abc]".
@@ -285,9 +291,8 @@ Public Class Form1
         Try
             _StsMsg.Text = "データベースを圧縮します"
             _Sts.Refresh()
-            ' Builds the connection from _CurDB and uses a fresh connection of its own, not _Cn1.
+            ' Uses the current database's _ConStr on a fresh connection of its own, not _Cn1.
             ' VACUUM cannot run inside an open transaction.
-            _ConStr = "Data Source=" & _CurDB
             Using lv_Cn As New SQLiteConnection(_ConStr)
                 Using lv_Cm As New SQLiteCommand
                     lv_Cn.Open()
@@ -298,6 +303,7 @@ Public Class Form1
             End Using
             _StsMsg.Text = "データベースを圧縮しました"
         Catch ex As Exception
+            _StsMsg.Text = ex.ToString
         End Try
     End Sub
     Private Sub _DGV_DataBindingComplete(ByVal sender As Object, ByVal e As DataGridViewBindingCompleteEventArgs)
@@ -524,8 +530,13 @@ Public Class Form1
             If _CbBx_Read.Items.Count > 0 Then _CbBx_Read.SelectedIndex = 0
             If _CbBx_Execute.Items.Count > 0 Then _CbBx_Execute.SelectedIndex = 0
             ' Data is read automatically only for a newly created tab. Existing tabs keep their
-            ' grid contents and any unsaved edits.
-            If _ReadFlg Then _B_Read.PerformClick()
+            ' grid contents and any unsaved edits, which Update then commits with the read query.
+            If _ReadFlg Then
+                _B_Read.PerformClick()
+            Else
+                _DS1 = CType(_SelDGV.DataSource, DataTable).DataSet
+                _Cmd1.CommandText = _CbBx_Read.Text
+            End If
         Catch ex As Exception
         End Try
     End Sub
@@ -730,10 +741,11 @@ Public Class Form1
             End If
             Dim _Bsh As New SolidBrush(_BkColor)
             e.Graphics.FillRectangle(_Bsh, e.Bounds)
+            _Bsh.Dispose()
             Dim _WkStr As String = _TC.TabPages(e.Index).Text
             ' Insets the text 3 pixels from the tab's top-left corner.
             Dim _RctF As New Rectangle(e.Bounds.X + 3, e.Bounds.Y + 3, e.Bounds.Width, e.Bounds.Height)
-            e.Graphics.DrawString(_WkStr, e.Font, New SolidBrush(Color.Black), _RctF, New StringFormat)
+            e.Graphics.DrawString(_WkStr, e.Font, Brushes.Black, _RctF)
         Catch ex As Exception
         End Try
     End Sub
@@ -741,15 +753,16 @@ Public Class Form1
     Private Sub _IniRead()
         Try
             Dim _Path As String = _MyPath & "\ValroNex.txt"
-            If Not File.Exists(_Path) Then Exit Sub
-            Using sr As New StreamReader(_Path, System.Text.Encoding.GetEncoding(932))
-                Dim _Rec As String
-                While sr.Peek >= 0
-                    ' Only the last line counts. _IniOut writes a single line.
-                    _Rec = Trim(sr.ReadLine)
-                    _CurDB = _Rec
-                End While
-            End Using
+            If File.Exists(_Path) Then
+                Using sr As New StreamReader(_Path, System.Text.Encoding.GetEncoding(932))
+                    Dim _Rec As String
+                    While sr.Peek >= 0
+                        ' Only the last line counts. _IniOut writes a single line.
+                        _Rec = Trim(sr.ReadLine)
+                        _CurDB = _Rec
+                    End While
+                End Using
+            End If
             ' A database given on the command line takes priority over the saved one.
             If Not _RqDB = "" Then
                 _CurDB = _RqDB

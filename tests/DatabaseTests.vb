@@ -16,7 +16,7 @@ Public Class DatabaseTests
     End Sub
 
     <Fact>
-    Public Sub StartPrefersArgumentAndNeedsSettingsFile()
+    Public Sub StartPrefersArgumentWithOrWithoutSettingsFile()
         Dim db As String = MakeDb("start"), db2 As String = MakeDb("arg")
         Exec(db2, "Create Table extra(x)")
         WriteFile("ValroNex_DB.txt", db2)
@@ -25,8 +25,8 @@ Public Class DatabaseTests
             Assert.Equal({db2}, form._CbBx_DB.Items.Cast(Of String)())
         End Using
         Using form As Form1 = Start(Nothing, db2)
-            Assert.Empty(Tables(form))
-            Assert.False(form._B_Vacu.Enabled)
+            Assert.Contains("extra", Tables(form))
+            Assert.Equal({db2}, form._CbBx_DB.Items.Cast(Of String)())
         End Using
     End Sub
 

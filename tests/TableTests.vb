@@ -43,13 +43,16 @@ Public Class TableTests
             Assert.False(form._B_Update.Enabled)
             Open(form, "items")
             Assert.True(form._B_Update.Enabled)
+            grid.Rows(0).Cells("name").Value = "switched"
+            form._B_Update.PerformClick()
+            Assert.Equal("switched", Exec(db, "Select name From items Where id = 1"))
             Open(form, "v_items")
             Assert.False(form._B_Update.Enabled)
         End Using
     End Sub
 
     <Fact>
-    Public Sub FailedCommitStoresNothing()
+    Public Sub FailedCommitShowsErrorAndKeepsEdits()
         Dim db As String = MakeDb("rollback")
         Exec(db, "Create Unique Index u On items(qty)")
         Using form As Form1 = Start(db)
@@ -57,8 +60,13 @@ Public Class TableTests
             grid.Rows(0).Cells("name").Value = "changed"
             grid.Rows(2).Cells("qty").Value = 2
             form._B_Update.PerformClick()
-            Assert.Equal("0行処理し3行読込みました", form._StsMsg.Text)
+            Assert.Contains("UNIQUE", form._StsMsg.Text)
+            Assert.Equal("changed,ＡＢＣ,ｶﾀｶﾅ", Names(grid))
             Assert.Equal("abc", Exec(db, "Select name From items Where id = 1"))
+            grid.Rows(2).Cells("qty").Value = 5
+            form._B_Update.PerformClick()
+            Assert.Equal("2行処理し3行読込みました", form._StsMsg.Text)
+            Assert.Equal("changed", Exec(db, "Select name From items Where id = 1"))
             ' A commit that fails on a bad select (left by a failed 実行) holds no lock.
             form._CbBx_Execute.Text = "Updat items"
             form._B_Execute.PerformClick()
@@ -66,10 +74,10 @@ Public Class TableTests
             Assert.Contains("syntax error", form._StsMsg.Text)
             Exec(db, "Update items Set qty = qty")
             form._B_Read.PerformClick()
-            grid.Rows(0).Cells("name").Value = "changed"
+            grid.Rows(0).Cells("name").Value = "again"
             form._B_Update.PerformClick()
             Assert.Equal("1行処理し3行読込みました", form._StsMsg.Text)
-            Assert.Equal("changed", Exec(db, "Select name From items Where id = 1"))
+            Assert.Equal("again", Exec(db, "Select name From items Where id = 1"))
         End Using
     End Sub
 
