@@ -47,8 +47,6 @@ Public Class Form1
             Next
             _DGV_Fld.AutoGenerateColumns = True
             _DGV_00.AutoGenerateColumns = True
-            _DGV_Fld.AutoGenerateColumns = True
-            _DGV_00.AutoGenerateColumns = True
             ' _IniRead needs _MyPath and _RqDB, so it has to run after both are set.
             _IniRead()
         Catch ex As Exception
@@ -298,7 +296,7 @@ Public Class Form1
                     lv_Cn.Open()
                     lv_Cm.Connection = lv_Cn
                     lv_Cm.CommandText = "VACUUM"
-                    Dim _Cnt As Integer = lv_Cm.ExecuteNonQuery
+                    lv_Cm.ExecuteNonQuery()
                 End Using
             End Using
             _StsMsg.Text = "データベースを圧縮しました"
@@ -505,7 +503,7 @@ Public Class Form1
                     Dim _Rec As String
                     While sr.Peek >= 0
                         _Rec = Trim(sr.ReadLine)
-                        If Not _Rec = "" AndAlso Not _Rec = "" Then
+                        If Not _Rec = "" Then
                             _CbBx_Read.Items.Add(_Rec)
                         End If
                     End While
@@ -521,7 +519,7 @@ Public Class Form1
                     Dim _Rec As String
                     While sr.Peek >= 0
                         _Rec = Trim(sr.ReadLine)
-                        If Not _Rec = "" AndAlso Not _Rec = "" Then
+                        If Not _Rec = "" Then
                             _CbBx_Execute.Items.Add(_Rec)
                         End If
                     End While
@@ -668,7 +666,7 @@ Public Class Form1
                     Dim _Rec As String
                     While sr.Peek >= 0
                         _Rec = Trim(sr.ReadLine)
-                        If Not _Rec = "" AndAlso Not _Rec = "" Then
+                        If Not _Rec = "" Then
                             _CbBx_DB.Items.Add(_Rec)
                         End If
                     End While
@@ -685,7 +683,7 @@ Public Class Form1
                     Dim _Rec As String
                     While sr.Peek >= 0
                         _Rec = Trim(sr.ReadLine)
-                        If Not _Rec = "" AndAlso Not _Rec = "" Then
+                        If Not _Rec = "" Then
                             _CbBx_Read.Items.Add(_Rec)
                         End If
                     End While
@@ -701,7 +699,7 @@ Public Class Form1
                     Dim _Rec As String
                     While sr.Peek >= 0
                         _Rec = Trim(sr.ReadLine)
-                        If Not _Rec = "" AndAlso Not _Rec = "" Then
+                        If Not _Rec = "" Then
                             _CbBx_Execute.Items.Add(_Rec)
                         End If
                     End While
@@ -744,8 +742,8 @@ Public Class Form1
             _Bsh.Dispose()
             Dim _WkStr As String = _TC.TabPages(e.Index).Text
             ' Insets the text 3 pixels from the tab's top-left corner.
-            Dim _RctF As New Rectangle(e.Bounds.X + 3, e.Bounds.Y + 3, e.Bounds.Width, e.Bounds.Height)
-            e.Graphics.DrawString(_WkStr, e.Font, Brushes.Black, _RctF)
+            Dim _Rct As New Rectangle(e.Bounds.X + 3, e.Bounds.Y + 3, e.Bounds.Width, e.Bounds.Height)
+            e.Graphics.DrawString(_WkStr, e.Font, Brushes.Black, _Rct)
         Catch ex As Exception
         End Try
     End Sub
@@ -755,11 +753,9 @@ Public Class Form1
             Dim _Path As String = _MyPath & "\ValroNex.txt"
             If File.Exists(_Path) Then
                 Using sr As New StreamReader(_Path, System.Text.Encoding.GetEncoding(932))
-                    Dim _Rec As String
                     While sr.Peek >= 0
                         ' Only the last line counts. _IniOut writes a single line.
-                        _Rec = Trim(sr.ReadLine)
-                        _CurDB = _Rec
+                        _CurDB = Trim(sr.ReadLine)
                     End While
                 End Using
             End If
@@ -774,7 +770,7 @@ Public Class Form1
                     Dim _Rec As String
                     While sr.Peek >= 0
                         _Rec = Trim(sr.ReadLine)
-                        If Not _Rec = "" AndAlso Not _Rec = "" Then
+                        If Not _Rec = "" Then
                             _CbBx_DB.Items.Add(_Rec)
                         End If
                     End While
