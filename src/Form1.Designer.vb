@@ -31,7 +31,7 @@ Partial Class Form1
     Friend WithEvents _CbBx_Read As System.Windows.Forms.ComboBox
     Friend WithEvents _CMSCon As System.Windows.Forms.ContextMenuStrip
     Friend WithEvents _CMSDB As System.Windows.Forms.ContextMenuStrip
-    Friend WithEvents _CMSDVG As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents _CMSDGV As System.Windows.Forms.ContextMenuStrip
     Friend WithEvents _CMSTab As System.Windows.Forms.ContextMenuStrip
     Friend WithEvents _CMSUpd As System.Windows.Forms.ContextMenuStrip
     Friend WithEvents _DGV_00 As OzDGV.OzDGV
@@ -102,7 +102,7 @@ Partial Class Form1
         Me._CMSCon = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me._MI_Sel = New System.Windows.Forms.ToolStripMenuItem
         Me._MI_Pst = New System.Windows.Forms.ToolStripMenuItem
-        Me._CMSDVG = New System.Windows.Forms.ContextMenuStrip(Me.components)
+        Me._CMSDGV = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me._MI_Cpy = New System.Windows.Forms.ToolStripMenuItem
         Me._CMSTab = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me._MI_CloseTab = New System.Windows.Forms.ToolStripMenuItem
@@ -138,7 +138,7 @@ Partial Class Form1
         Me._CMSDB.SuspendLayout()
         Me._CMSUpd.SuspendLayout()
         Me._CMSCon.SuspendLayout()
-        Me._CMSDVG.SuspendLayout()
+        Me._CMSDGV.SuspendLayout()
         Me._CMSTab.SuspendLayout()
         CType(Me._DGV_00, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me._DGV_Fld, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -320,7 +320,7 @@ Partial Class Form1
         '_CMSUpd
         '
         Me._CMSUpd.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me._MI_Ins, Me._MI_Upd, Me._MI_Del, Me._MI_Pst2, Me._Sep03, Me._MI_EditUpd, Me._MI_ReReadUpd})
-        Me._CMSUpd.Name = "_CMS"
+        Me._CMSUpd.Name = "_CMSUpd"
         Me._CMSUpd.Size = New System.Drawing.Size(119, 142)
         '
         '_MI_Ins
@@ -381,11 +381,11 @@ Partial Class Form1
         Me._MI_Pst.Size = New System.Drawing.Size(117, 22)
         Me._MI_Pst.Text = "貼付け"
         '
-        '_CMSDVG
+        '_CMSDGV
         '
-        Me._CMSDVG.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me._MI_Cpy})
-        Me._CMSDVG.Name = "_CMSDVG"
-        Me._CMSDVG.Size = New System.Drawing.Size(154, 26)
+        Me._CMSDGV.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me._MI_Cpy})
+        Me._CMSDGV.Name = "_CMSDGV"
+        Me._CMSDGV.Size = New System.Drawing.Size(154, 26)
         '
         '_MI_Cpy
         '
@@ -431,7 +431,7 @@ Partial Class Form1
         Me._DGV_Fld.BackgroundColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer))
         Me._DGV_Fld.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me._DGV_Fld.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
-        Me._DGV_Fld.ContextMenuStrip = Me._CMSDVG
+        Me._DGV_Fld.ContextMenuStrip = Me._CMSDGV
         Me._DGV_Fld.Dock = System.Windows.Forms.DockStyle.Fill
         Me._DGV_Fld.Location = New System.Drawing.Point(0, 0)
         Me._DGV_Fld.Margin = New System.Windows.Forms.Padding(0)
@@ -752,7 +752,7 @@ Partial Class Form1
         Me._CMSDB.ResumeLayout(False)
         Me._CMSUpd.ResumeLayout(False)
         Me._CMSCon.ResumeLayout(False)
-        Me._CMSDVG.ResumeLayout(False)
+        Me._CMSDGV.ResumeLayout(False)
         Me._CMSTab.ResumeLayout(False)
         CType(Me._DGV_00, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me._DGV_Fld, System.ComponentModel.ISupportInitialize).EndInit()
